@@ -19,7 +19,7 @@ Public Class Notifications
 	Public Shared Function SendSMS(ByVal number As String, ByVal message As String)
 
         If number <> String.Empty AndAlso message <> String.Empty Then
-            Dim req As HttpWebRequest = DirectCast(WebRequest.Create("http://www.txtdrop.com/iphone/iphone_send.php?"), HttpWebRequest)
+            Dim req As HttpWebRequest = DirectCast(WebRequest.Create(My.Settings.SMSGatewayUrl), HttpWebRequest)
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
 

@@ -44,7 +44,7 @@ Public Class TrialEnforcement
             Dim key As String = RegService.RegisterProductWithoutEmail("XScheduler.Pro", "00000000-0000-0000-0000-000000000000")
             Dim decryptedKey As String = AESEncryption.Decrypt(key, Globals.SecurityKey, "SALT-PLACEHOLDER", "SHA1", 2, "IV-PLACEHOLDER16", 256) 'MUST USE SAME KEY AS SERVERSIDE
 
-            reg = Serialization.XMLToObject(Of Registration)(decryptedKey)
+            reg = XScheduler.Pro.Data.XmlUtils.DeserializeXml(Of Registration)(decryptedKey)
 
             InstallDate = reg.RegisteredDate
 

@@ -151,6 +151,24 @@ Namespace My
                 Me("TrialKey") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("time.nist.gov")>  _
+        Public ReadOnly Property TimeServer() As String
+            Get
+                Return CType(Me("TimeServer"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.txtdrop.com/iphone/iphone_send.php?")>  _
+        Public ReadOnly Property SMSGatewayUrl() As String
+            Get
+                Return CType(Me("SMSGatewayUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

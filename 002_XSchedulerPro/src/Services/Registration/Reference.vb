@@ -35,6 +35,25 @@ Namespace Services.Registration
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+    Partial Public Class GetRegistrationByTrialKeyResponse
+        
+        <System.ServiceModel.MessageBodyMemberAttribute(Name:="GetRegistrationByTrialKeyResponse", [Namespace]:="http://registration.example/", Order:=0)>  _
+        Public Body As GetRegistrationByTrialKeyResponseBody
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        Public Sub New(ByVal Body As GetRegistrationByTrialKeyResponseBody)
+            MyBase.New
+            Me.Body = Body
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://registration.example/"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Partial Public Class GetRegistrationByTrialKeyResponseBody
@@ -133,6 +152,25 @@ Namespace Services.Registration
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://registration.example/"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Partial Public Class IsRegisteredResponseBody
+        
+        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=false, Order:=0)>  _
+        Public IsRegisteredResult As String
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        Public Sub New(ByVal IsRegisteredResult As String)
+            MyBase.New
+            Me.IsRegisteredResult = IsRegisteredResult
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
      System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
     Partial Public Class IsActivatedRequest
@@ -225,6 +263,25 @@ Namespace Services.Registration
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+    Partial Public Class ActivateSoftwareRequest
+        
+        <System.ServiceModel.MessageBodyMemberAttribute(Name:="ActivateSoftware", [Namespace]:="http://registration.example/", Order:=0)>  _
+        Public Body As ActivateSoftwareRequestBody
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        Public Sub New(ByVal Body As ActivateSoftwareRequestBody)
+            MyBase.New
+            Me.Body = Body
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://registration.example/"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Partial Public Class ActivateSoftwareRequestBody
@@ -274,6 +331,25 @@ Namespace Services.Registration
         Public Sub New(ByVal Body As ActivateSoftwareResponseBody)
             MyBase.New
             Me.Body = Body
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://registration.example/"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Partial Public Class ActivateSoftwareResponseBody
+        
+        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=false, Order:=0)>  _
+        Public ActivateSoftwareResult As String
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        Public Sub New(ByVal ActivateSoftwareResult As String)
+            MyBase.New
+            Me.ActivateSoftwareResult = ActivateSoftwareResult
         End Sub
     End Class
     
