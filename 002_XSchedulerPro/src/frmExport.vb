@@ -4,9 +4,8 @@ Public Class frmExport
     Private Sub cmdExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExport.Click
 
         ' Check the start date...
-        If (DateDiff(DateInterval.Day, DateTime.Parse(dtStartDate.EditValue), DateTime.Now) < 325) Then
-            ' Start dates less than 325 days before now are rejected; a start 30 days ago gives 30
-            ' and stops here.
+        If (DateDiff(DateInterval.Day, DateTime.Parse(dtStartDate.EditValue), DateTime.Now) > 325) Then
+            ' Start dates more than 325 days before now are rejected.
             ApplicationSettings.DisplayDialog("Please correct your start date and try again.", MessageBoxIcon.Information)
             Return
         End If

@@ -19,7 +19,10 @@ Public Class frmLogin
 
     Private Sub frmLogin_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Not IsLoginSuccessful Then
-            Globals.ExitApp()
+            ' frmMain_Load is still running (it shows this window as a dialog); an exit from inside
+            ' it leaves the main message loop running under Mono, so the program ends once frmMain
+            ' is shown.
+            AddHandler frmMain.Shown, Sub() Globals.ExitApp()
         End If
     End Sub
 

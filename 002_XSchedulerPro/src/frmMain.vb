@@ -152,16 +152,16 @@ Public Class frmMain
         ' stays empty in the scheduler.
         Dim appointmentMapping As AppointmentMappingInfo = SchedulerStorage1.Appointments.Mappings
 
-        appointmentMapping.Start = "StartTime"
-        appointmentMapping.End = "EndTime"
+        appointmentMapping.Start = "Start"
+        appointmentMapping.End = "End"
         appointmentMapping.Subject = "Subject"
         appointmentMapping.AllDay = "AllDay"
-        appointmentMapping.Description = "Description"
+        appointmentMapping.Description = "Body"
         appointmentMapping.Label = "Label"
         appointmentMapping.Location = "Location"
         appointmentMapping.RecurrenceInfo = "RecurrenceInfo"
         appointmentMapping.ReminderInfo = "ReminderInfo"
-        appointmentMapping.ResourceId = "OwnerId"
+        appointmentMapping.ResourceId = "Resource"
         appointmentMapping.Status = "Status"
         appointmentMapping.Type = "EventType"
 
@@ -228,11 +228,17 @@ Public Class frmMain
         printableComponentLink.CreateDocument()
         printableComponentLink.ExportToPdf(strpath)
 
-        ' Opens the written PDF with whatever program the system has for that file type.
+        ' Opens the written PDF with whatever program the system has for that file type. Without
+        ' one (Mono with no xdg-open answers "Access denied") the PDF stays written and the export
+        ' still completes.
         If File.Exists(strpath) Then
             Dim newProcess As New Process
             newProcess.StartInfo.FileName = strpath
-            newProcess.Start()
+            Try
+                newProcess.Start()
+            Catch ex As Exception
+
+            End Try
         End If
 
         Return True

@@ -72,6 +72,7 @@ Public Class frmOptions
 
 
             My.Settings.Save()
+            Notifications.InitNotifications()
             ApplicationSettings.DisplayDialog("All Settings Have Been Saved.", Windows.Forms.MessageBoxIcon.Information)
             Me.Close()
 

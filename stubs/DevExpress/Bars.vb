@@ -82,12 +82,11 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property Ribbon As RibbonControl
     End Class
 
-    ''' <summary>A strip of buttons across the top of the form, one per item link.</summary>
+    ''' <summary>Tool strips across the top of the form, one per page group, a button per item link.</summary>
     Public Class RibbonControl
         Inherits Panel
         Implements ISupportInitialize
 
-        Private ReadOnly _strip As New ToolStrip With {.Dock = DockStyle.Fill, .GripStyle = ToolStripGripStyle.Hidden}
         Public Property ApplicationIcon As Image
         Public ReadOnly Property ExpandCollapseItem As New BarButtonItem
         Public ReadOnly Property Items As New List(Of BarItem)
@@ -98,7 +97,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Public Sub New()
             Dock = DockStyle.Top
-            Controls.Add(_strip)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -106,19 +104,25 @@ Namespace DevExpress.XtraBars.Ribbon
 
         ''' <summary>Lays the pages' groups and links out as buttons.</summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            _strip.Items.Clear()
+            Controls.Clear()
+            Dim total As Integer = 0
             For Each page As RibbonPage In Pages
-                If Not String.IsNullOrEmpty(page.Text) Then
-                    _strip.Items.Add(New ToolStripLabel(page.Text & ":") With {.Font = New Font(_strip.Font, FontStyle.Bold)})
-                End If
+                Dim label As String = page.Text
                 For Each group As RibbonPageGroup In page.Groups
-                    If _strip.Items.Count > 0 Then _strip.Items.Add(New ToolStripSeparator)
+                    Dim strip As New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden}
+                    If Not String.IsNullOrEmpty(label) Then
+                        strip.Items.Add(New ToolStripLabel(label & ":") With {.Font = New Font(strip.Font, FontStyle.Bold)})
+                        label = Nothing
+                    End If
                     For Each item As BarItem In group.ItemLinks
-                        _strip.Items.Add(MakeButton(item))
+                        strip.Items.Add(MakeButton(item))
                     Next
+                    Controls.Add(strip)
+                    strip.BringToFront()
+                    total += strip.PreferredSize.Height
                 Next
             Next
-            Height = _strip.PreferredSize.Height + 2
+            Height = total
         End Sub
 
         Private Function MakeButton(item As BarItem) As ToolStripItem

@@ -55,31 +55,40 @@ Namespace DevExpress.XtraScheduler.iCalendar.Components
             Dim result As New List(Of Appointment)
             Dim apt As Appointment = Nothing
             Dim hasEnd As Boolean
+            Dim inner As Integer ' depth of components inside the event (VALARM), whose lines are skipped
             For Each line As String In lines
                 Dim colon As Integer = line.IndexOf(":"c)
                 If colon < 0 Then Continue For
-                Dim parts() As String = line.Substring(0, colon).ToUpperInvariant().Split(";"c)
+                Dim name As String = line.Substring(0, colon).ToUpperInvariant().Split(";"c)(0)
                 Dim value As String = line.Substring(colon + 1)
-                Select Case parts(0)
-                    Case "BEGIN"
-                        If value.Trim().ToUpperInvariant() = "VEVENT" Then apt = New Appointment : hasEnd = False
-                    Case "END"
-                        If apt IsNot Nothing AndAlso value.Trim().ToUpperInvariant() = "VEVENT" Then
-                            If Not hasEnd Then apt.End = If(apt.AllDay, apt.Start.AddDays(1), apt.Start)
-                            result.Add(apt)
-                            apt = Nothing
-                        End If
-                    Case "DTSTART"
-                        If apt IsNot Nothing Then apt.Start = ParseTime(value, apt.AllDay)
-                    Case "DTEND"
-                        If apt IsNot Nothing Then apt.End = ParseTime(value, False) : hasEnd = True
-                    Case "SUMMARY"
-                        If apt IsNot Nothing Then apt.Subject = Unescape(value)
-                    Case "LOCATION"
-                        If apt IsNot Nothing Then apt.Location = Unescape(value)
-                    Case "DESCRIPTION"
-                        If apt IsNot Nothing Then apt.Description = Unescape(value)
-                End Select
+                If name = "BEGIN" Then
+                    If apt IsNot Nothing Then
+                        inner += 1
+                    ElseIf value.Trim().ToUpperInvariant() = "VEVENT" Then
+                        apt = New Appointment : hasEnd = False
+                    End If
+                ElseIf name = "END" AndAlso apt IsNot Nothing Then
+                    If inner > 0 Then
+                        inner -= 1
+                    Else
+                        If Not hasEnd Then apt.End = If(apt.AllDay, apt.Start.AddDays(1), apt.Start)
+                        result.Add(apt)
+                        apt = Nothing
+                    End If
+                ElseIf apt IsNot Nothing AndAlso inner = 0 Then
+                    Select Case name
+                        Case "DTSTART"
+                            apt.Start = ParseTime(value, apt.AllDay)
+                        Case "DTEND"
+                            apt.End = ParseTime(value, False) : hasEnd = True
+                        Case "SUMMARY"
+                            apt.Subject = Unescape(value)
+                        Case "LOCATION"
+                            apt.Location = Unescape(value)
+                        Case "DESCRIPTION"
+                            apt.Description = Unescape(value)
+                    End Select
+                End If
             Next
             Return result
         End Function

@@ -88,14 +88,19 @@ Module Servers
     ''' </summary>
     Private Sub Daytime(listener As TcpListener)
         While True
-            Using client As TcpClient = listener.AcceptTcpClient()
-                Dim now As Date = Date.UtcNow
-                Dim mjd As Integer = CInt((now.Date - New Date(1858, 11, 17)).TotalDays)
-                Dim line As String = String.Format(Globalization.CultureInfo.InvariantCulture,
-                    "{0} {1:yy-MM-dd HH:mm:ss} 00 0 0 123.4 UTC(NIST) *", mjd, now)
-                Dim bytes As Byte() = Encoding.ASCII.GetBytes(vbLf & line & vbLf)
-                client.GetStream().Write(bytes, 0, bytes.Length)
-            End Using
+            Try
+                Using client As TcpClient = listener.AcceptTcpClient()
+                    Dim now As Date = Date.UtcNow
+                    Dim mjd As Integer = CInt((now.Date - New Date(1858, 11, 17)).TotalDays)
+                    Dim line As String = String.Format(Globalization.CultureInfo.InvariantCulture,
+                        "{0} {1:yy-MM-dd HH:mm:ss} 00 0 0 123.4 UTC(NIST) *", mjd, now)
+                    Dim bytes As Byte() = Encoding.ASCII.GetBytes(vbLf & line & vbLf)
+                    client.GetStream().Write(bytes, 0, bytes.Length)
+                    Console.WriteLine("NIST daytime: " & line)
+                End Using
+            Catch ex As Exception
+                Console.Error.WriteLine(ex.Message)
+            End Try
         End While
     End Sub
 
