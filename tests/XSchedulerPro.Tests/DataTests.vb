@@ -52,3 +52,14 @@ Public Class EncryptionTests
     End Sub
 
 End Class
+
+<TestFixture>
+Public Class NotificationTests
+
+    <Test>
+    Public Sub SendSmsRefusesAnEmptyNumberOrMessage()
+        Assert.That(XScheduler.Pro.Notifications.SendSMS("", "Subject: Call Ann"), [Is].False)
+        Assert.That(XScheduler.Pro.Notifications.SendSMS("555-123-4567", ""), [Is].False)
+    End Sub
+
+End Class
