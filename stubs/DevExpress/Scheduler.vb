@@ -28,7 +28,18 @@ Namespace DevExpress.XtraScheduler
         Public Property ResourceId As Object
         ''' <summary>The data source item this appointment was read from; Nothing while not stored.</summary>
         Friend Property Source As Object
+
+        ''' <summary>True when the appointment falls in the days from first up to (not including) after.</summary>
+        Friend Function Overlaps(first As Date, after As Date) As Boolean
+            Return Start < after AndAlso ([End] > first OrElse Start >= first)
+        End Function
     End Class
+
+    Friend Module ViewNames
+        Function Caption(view As SchedulerViewType) As String
+            Return If(view = SchedulerViewType.WorkWeek, "Work Week", view.ToString())
+        End Function
+    End Module
 
     Public Class AppointmentMappingInfo
         Public Property Start As String
@@ -368,8 +379,8 @@ Namespace DevExpress.XtraScheduler
         ''' <summary>What a double-click does: raises EditAppointmentFormShowing for the appointment, or for a new one when Nothing.</summary>
         Public Sub EditAppointment(apt As Appointment)
             If apt Is Nothing Then
-                Dim first As Date = VisibleRange().Item1
-                Dim begin As Date = If(Date.Today >= first AndAlso Date.Today < VisibleRange().Item2, Date.Today.AddHours(Date.Now.Hour + 1), first.AddHours(9))
+                Dim range As Tuple(Of Date, Date) = VisibleRange()
+                Dim begin As Date = If(Date.Today >= range.Item1 AndAlso Date.Today < range.Item2, Date.Today.AddHours(Date.Now.Hour + 1), range.Item1.AddHours(9))
                 apt = New Appointment With {.Start = begin, .End = begin.AddMinutes(30)}
             End If
             Dim e As New AppointmentFormEventArgs(apt) With {.Parent = FindForm()}
@@ -406,14 +417,14 @@ Namespace DevExpress.XtraScheduler
 
         Private Sub RefreshView()
             Dim range As Tuple(Of Date, Date) = VisibleRange()
-            Dim viewName As String = If(_viewType = SchedulerViewType.WorkWeek, "Work Week", _viewType.ToString())
+            Dim viewName As String = ViewNames.Caption(_viewType)
             Dim days As String = range.Item1.ToString("ddd d MMM yyyy")
             If range.Item2 > range.Item1.AddDays(1) Then days &= " - " & range.Item2.AddDays(-1).ToString("ddd d MMM yyyy")
             _heading.Text = String.Format("  {0} view  |  {1}  |  Day view time scale: {2} min", viewName, days, Views.DayView.TimeScale.TotalMinutes)
 
             _shown = New List(Of Appointment)
             If _storage IsNot Nothing Then
-                _shown = _storage.Appointments.Items.Where(Function(a) a.Start < range.Item2 AndAlso (a.End > range.Item1 OrElse a.Start >= range.Item1) AndAlso _storage.Appointments.Matches(a)).OrderBy(Function(a) a.Start).ToList()
+                _shown = _storage.Appointments.Items.Where(Function(a) a.Overlaps(range.Item1, range.Item2) AndAlso _storage.Appointments.Matches(a)).OrderBy(Function(a) a.Start).ToList()
             End If
             _list.BeginUpdate()
             _list.Items.Clear()
@@ -534,7 +545,7 @@ Namespace DevExpress.XtraScheduler.UI
         Public Overrides Property Caption As String
             Get
                 If MyBase.Caption <> "" Then Return MyBase.Caption
-                Return If(SchedulerViewType = SchedulerViewType.WorkWeek, "Work Week", SchedulerViewType.ToString())
+                Return ViewNames.Caption(SchedulerViewType)
             End Get
             Set(value As String)
                 MyBase.Caption = value

@@ -203,7 +203,7 @@ Namespace DevExpress.XtraPrinting
                 gfx.DrawLine(XPens.Black, 40, y + 4, page.Width.Point - 40, y + 4)
                 y += 8
                 Dim nextDay As Date = day.AddDays(1)
-                For Each apt As XtraScheduler.Appointment In items.Where(Function(a) a.Start < nextDay AndAlso (a.End > day OrElse a.Start >= day)).OrderBy(Function(a) a.Start)
+                For Each apt As XtraScheduler.Appointment In items.Where(Function(a) a.Overlaps(day, nextDay)).OrderBy(Function(a) a.Start)
                     If y + aptFont.GetHeight() > page.Height.Point - 40 Then
                         gfx.Dispose()
                         page = _document.AddPage()
