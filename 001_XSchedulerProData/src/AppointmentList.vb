@@ -147,7 +147,7 @@ Public Class AppointmentList
 
     Public ReadOnly Property SupportsSearching() As Boolean Implements System.ComponentModel.IBindingList.SupportsSearching
         Get
-            Return True
+            Return False
         End Get
     End Property
 

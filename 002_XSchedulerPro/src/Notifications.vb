@@ -31,11 +31,12 @@ Public Class Notifications
 
             dataStream.Write(byteArray, 0, byteArray.Length)
 
-            Dim resp As HttpWebResponse = DirectCast(req.GetResponse(), HttpWebResponse)
             dataStream.Close()
+            Dim resp As HttpWebResponse = DirectCast(req.GetResponse(), HttpWebResponse)
 
             Dim sr As New StreamReader(resp.GetResponseStream())
             Dim result As String = sr.ReadToEnd()
+            resp.Close()
 
             Return True
         End If

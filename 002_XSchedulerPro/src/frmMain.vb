@@ -31,7 +31,8 @@ Public Class frmMain
 #Region "Form Load/Closing Operations"
 
     ''' <summary>
-    ''' Saves before closing the other forms. Any error is swallowed so the window can always close.
+    ''' Saves before closing the other forms. A failed save is reported; a close by the user can then
+    ''' be cancelled to keep the schedule open, a close by the program goes on.
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -44,7 +45,7 @@ Public Class frmMain
             Dim frmToClose As Form
             ' Close every other open form; frmMain is skipped because it is already the one
             ' closing.
-            For Each frmToClose In Application.OpenForms
+            For Each frmToClose In Application.OpenForms.Cast(Of Form).ToList()
                 If Not frmToClose.Name = "frmMain" Then
                     frmToClose.Close()
                 End If
@@ -52,7 +53,11 @@ Public Class frmMain
             Next
 
         Catch ex As Exception
-            'Error
+            If e.CloseReason = CloseReason.UserClosing Then
+                e.Cancel = ApplicationSettings.DisplayDialog("There was an error saving appointments. Click Cancel to keep the schedule open.", MessageBoxIcon.Warning, True) = DialogResult.Cancel
+            Else
+                ApplicationSettings.DisplayDialog("There was an error saving appointments.", MessageBoxIcon.Warning)
+            End If
         End Try
     End Sub
 
@@ -95,7 +100,9 @@ Public Class frmMain
             tmMonitor.Start()
 
         Catch ex As Exception
-            'Error
+            ' The window does not run with a list that failed to load.
+            ApplicationSettings.DisplayDialog("There was an error loading your appointments. Please try again later.", MessageBoxIcon.Error)
+            Me.Close()
         End Try
 
 
@@ -227,6 +234,8 @@ Public Class frmMain
         printableComponentLink.Component = SchedulerControl1
         printableComponentLink.CreateDocument()
         printableComponentLink.ExportToPdf(strpath)
+        printableComponentLink.Dispose()
+        printingSystem.Dispose()
 
         ' Opens the written PDF with whatever program the system has for that file type. Without
         ' one (Mono with no xdg-open answers "Access denied") the PDF stays written and the export
@@ -239,6 +248,7 @@ Public Class frmMain
             Catch ex As Exception
 
             End Try
+            newProcess.Dispose()
         End If
 
         Return True
@@ -282,6 +292,7 @@ Public Class frmMain
         'Display The Edit Form
         e.DialogResult = form.ShowDialog(e.Parent)
         e.Handled = True
+        form.Dispose()
 
     End Sub
 
@@ -376,8 +387,8 @@ Public Class frmMain
             ApplicationSettings.DisplayDialog("When you click OK please select the VCalender formatted file location.", MessageBoxIcon.Information)
             OpenFileDialog1.Filter = "VCalender (*.VCS)|*.VCS"
             OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            OpenFileDialog1.ShowDialog()
-            Dim FileName As String = OpenFileDialog1.FileName
+            ' A cancelled dialog gives no file, not the one chosen the last time.
+            Dim FileName As String = If(OpenFileDialog1.ShowDialog() = DialogResult.OK, OpenFileDialog1.FileName, String.Empty)
             If Not FileName = String.Empty Then
                 ' Imported items go into the storage only. They are written to the data store when
                 ' SaveAll runs.
@@ -396,8 +407,8 @@ Public Class frmMain
             ApplicationSettings.DisplayDialog("When you click OK please select the ICalender formatted file location", MessageBoxIcon.Information)
             OpenFileDialog1.Filter = "ICalender (*.ICS)|*.ICS"
             OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            OpenFileDialog1.ShowDialog()
-            Dim FileName As String = OpenFileDialog1.FileName
+            ' A cancelled dialog gives no file, not the one chosen the last time.
+            Dim FileName As String = If(OpenFileDialog1.ShowDialog() = DialogResult.OK, OpenFileDialog1.FileName, String.Empty)
             If Not FileName = String.Empty Then
                 SchedulerStorage1.ImportFromICalendar(FileName)
                 ApplicationSettings.DisplayDialog("ICalender Import Is Now Completed. Be Sure to save your work.", MessageBoxIcon.Information)

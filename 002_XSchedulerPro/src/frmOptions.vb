@@ -21,7 +21,7 @@ Public Class frmOptions
             txtMobileNumber.Text = My.Settings.MobileNumber
             spTimeScale.EditValue = My.Settings.TimeScale
             ckEnableSMS.CheckState = IIf(My.Settings.IsSMSEnabled, CheckState.Checked, CheckState.Unchecked)
-            cboViewType.SelectedText = My.Settings.DefaultViewType
+            cboViewType.Text = My.Settings.DefaultViewType
             ckPasswordProtection.CheckState = IIf(My.Settings.IsPasswordProtected, CheckState.Checked, CheckState.Unchecked)
 
             If (ApplicationSettings.TrialEnforce.IsActivated = True) Then
@@ -57,7 +57,7 @@ Public Class frmOptions
                 Exit Sub
             End If
 
-            My.Settings.DefaultViewType = CStr(Me.cboViewType.SelectedText)
+            My.Settings.DefaultViewType = CStr(Me.cboViewType.Text)
             My.Settings.EmailAddress = CStr(Me.txtEmailAddress.Text.Trim)
             My.Settings.MobileNumber = CStr(Me.txtMobileNumber.Text)
             My.Settings.TimeScale = CInt(Me.spTimeScale.EditValue)

@@ -24,10 +24,10 @@ Public Class frmSearch
 
     Private Sub cboSearchFields_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSearchFields.SelectedValueChanged
         Try
-            If cboSearchFields.SelectedText <> String.Empty Then
+            If cboSearchFields.Text <> String.Empty Then
                 ' An empty selection keeps the previous field, so the filter never gets a blank
                 ' column name.
-                SelectedField = cboSearchFields.SelectedText
+                SelectedField = cboSearchFields.Text
             End If
         Catch ex As Exception
 

@@ -353,16 +353,6 @@ Namespace DevExpress.XtraEditors
             Properties.Owner = Me
             DropDownStyle = ComboBoxStyle.DropDownList
         End Sub
-
-        ''' <summary>The chosen item's text; setting it chooses the item with that text.</summary>
-        Public Shadows Property SelectedText As String
-            Get
-                Return If(SelectedItem Is Nothing, "", SelectedItem.ToString())
-            End Get
-            Set(value As String)
-                SelectedIndex = Items.IndexOf(value)
-            End Set
-        End Property
     End Class
 
     Public Class SpinEdit

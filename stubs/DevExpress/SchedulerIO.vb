@@ -175,10 +175,12 @@ End Namespace
 
 Namespace DevExpress.XtraPrinting
     Public Class PrintingSystem
+        Inherits System.ComponentModel.Component
     End Class
 
     ''' <summary>Prints a SchedulerControl through its DailyPrintStyle: a page for each day.</summary>
     Public Class PrintableComponentLink
+        Inherits System.ComponentModel.Component
         Public Property Component As Object
         Private _document As PdfDocument
 

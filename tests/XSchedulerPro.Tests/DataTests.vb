@@ -36,6 +36,14 @@ Public Class DataTests
         Assert.That(list(0).Subject, [Is].EqualTo("Kept"))
     End Sub
 
+    <Test>
+    Public Sub BindingCodeSearchesOnlyWhereTheListSaysItCan()
+        Dim list As ComponentModel.IBindingList = New AppointmentList
+        list.AddNew()
+        Dim subject As ComponentModel.PropertyDescriptor = ComponentModel.TypeDescriptor.GetProperties(GetType(Appointment))("Subject")
+        Assert.DoesNotThrow(Sub() If list.SupportsSearching Then list.Find(subject, "Dentist"))
+    End Sub
+
 End Class
 
 <TestFixture>

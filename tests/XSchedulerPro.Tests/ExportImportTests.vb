@@ -52,7 +52,8 @@ Public Class ExportImportTests
         Return a
     End Function
 
-    ''' <summary>Types the path into the program's open-file dialog and presses its Open button.</summary>
+    ''' <summary>Types the path into the program's open-file dialog and presses its Open button, or
+    ''' presses Cancel when fileName is Nothing.</summary>
     Private Shared Function FileDialogAnswering(dialog As FileDialog, fileName As String) As Timer
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -60,7 +61,7 @@ Public Class ExportImportTests
                                If box Is Nothing OrElse box.FindForm() Is Nothing OrElse Not box.FindForm().Visible Then Return
                                t.Stop()
                                box.Text = fileName
-                               CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+                               CType(GetType(FileDialog).GetField(If(fileName Is Nothing, "cancelButton", "openSaveButton"), BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
                            End Sub
         t.Start()
         Return t
@@ -70,7 +71,7 @@ Public Class ExportImportTests
         Using t As Timer = FileDialogAnswering(main.OpenFileDialog1, fileName)
             item.PerformClick()
         End Using
-        Assert.That(d.Messages.Last(), Does.Contain("Import Is Now Completed"))
+        Assert.That(d.Messages.Last(), Does.Contain(If(fileName Is Nothing, "location you have selected is invalid", "Import Is Now Completed")))
     End Sub
 
     Private Shared Function PdfText(fileName As String) As String
@@ -137,6 +138,10 @@ Public Class ExportImportTests
         Using d As New Dialogs
             Import(main.bbImportICalender, ics, d)
             Import(main.bbImportVCalander, vcs, d)
+            ' A cancelled dialog imports nothing, not the file chosen the last time.
+            Dim count As Integer = main.AppointmentCollection.Count
+            Import(main.bbImportICalender, Nothing, d)
+            Assert.That(main.AppointmentCollection.Count, [Is].EqualTo(count))
             main.bbSaveAll.PerformClick()
             Assert.That(d.Messages.Last(), Does.Contain("have been saved"))
         End Using

@@ -123,6 +123,32 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
+    Public Sub AnUnreadableStoreClosesTheWindowAndAFailedSaveAtCloseCanKeepItOpen()
+        CloseMain()
+        File.WriteAllText(DataStore, "<AppointmentList><broken")
+        Using d As New Dialogs()
+            Dim f As frmMain = OpenMain()
+            Assert.That(d.Messages, [Is].EqualTo({"There was an error loading your appointments. Please try again later."}))
+            Assert.That(f.Visible, [Is].False)
+        End Using
+        XScheduler.Pro.My.MyProject.Forms.frmMain = Nothing
+        Assert.That(File.ReadAllText(DataStore), [Is].EqualTo("<AppointmentList><broken"))
+
+        File.Delete(DataStore)
+        Dim main As frmMain = OpenMain()
+        AddAppointment(main, "Dentist", Date.Today.AddHours(9), "")
+        ApplicationSettings.AppointmentDataStore = Path.GetDirectoryName(DataStore)
+        Using d As New Dialogs(DialogResult.Cancel)
+            main.Close()
+            Assert.That(d.Messages, [Is].EqualTo({"There was an error saving appointments. Click Cancel to keep the schedule open."}))
+            Assert.That(main.Visible, [Is].True)
+        End Using
+        ApplicationSettings.AppointmentDataStore = DataStore
+        CloseMain()
+        Assert.That(File.ReadAllText(DataStore), Does.Contain("Dentist"))
+    End Sub
+
+    <Test>
     Public Sub AppointmentMadeAndEditedThroughTheEditFormLandsInAppointmentList()
         Dim f As frmMain = OpenMain()
         Dim start As Date = Date.Today.AddHours(10)
@@ -224,7 +250,7 @@ Public Class MainWindowTests
         Dim f As frmMain = OpenMain()
         Dim options As frmOptions = XScheduler.Pro.My.MyProject.Forms.frmOptions
         options.Show()
-        Assert.That(options.cboViewType.SelectedText, [Is].EqualTo("Week"))
+        Assert.That(options.cboViewType.Text, [Is].EqualTo("Week"))
         Assert.That(options.spTimeScale.EditValue, [Is].EqualTo(25D))
         Assert.That(f.SchedulerControl1.ActiveViewType, [Is].EqualTo(SchedulerViewType.Week))
 
@@ -237,7 +263,7 @@ Public Class MainWindowTests
             Assert.That(Settings.TimeScale, [Is].EqualTo(25))
 
             options.txtPassword.Text = "s3cret pass"
-            options.cboViewType.SelectedText = "Day"
+            options.cboViewType.SelectedIndex = 0
             options.ckEnableSMS.Checked = True
             options.txtMobileNumber.Text = "5550100"
             options.bbSave.PerformClick()
