@@ -14,7 +14,7 @@ Public Class ApplicationOptions
 	#Region "Methods"
 	Public Shared Sub InitAppOptions()
 		DefaultViewType = ParseViewType(My.Settings.DefaultViewType)
-		ViewTimeScale = CInt(IIf(My.Settings.TimeScale = 0, 15, My.Settings.TimeScale))
+		ViewTimeScale = If(My.Settings.TimeScale = 0, 15, My.Settings.TimeScale)
 	End Sub
 
 	Public Shared Function ParseViewType(view As String) As SchedulerViewType

@@ -31,7 +31,6 @@ Public Module ApplicationSettings
         ' button the user chose.
         If message = String.Empty Then Return System.Windows.Forms.DialogResult.None
 
-        Dim result As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(message, Application.ProductName, MessageBoxButtons.OKCancel, icn)
-        Return result
+        Return DevExpress.XtraEditors.XtraMessageBox.Show(message, Application.ProductName, MessageBoxButtons.OKCancel, icn)
     End Function
 End Module

@@ -36,11 +36,9 @@ Public Class SchedulerManager
     Public Shared Function ReadData(ByVal type As SchedulerTypes) As String
         Select Case type
             Case SchedulerTypes.Appointment
-                Dim AppointmentData As String = My.Computer.FileSystem.ReadAllText(ApplicationSettings.AppointmentDataStore)
-                Return AppointmentData
+                Return My.Computer.FileSystem.ReadAllText(ApplicationSettings.AppointmentDataStore)
             Case SchedulerTypes.Resource
-                Dim ResourceData As String = My.Computer.FileSystem.ReadAllText(ApplicationSettings.ResourceDataStore)
-                Return ResourceData
+                Return My.Computer.FileSystem.ReadAllText(ApplicationSettings.ResourceDataStore)
         End Select
         ' Returned only for an unknown type. A missing store file throws from ReadAllText
         ' instead of returning Nothing.

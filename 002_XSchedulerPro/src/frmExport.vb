@@ -18,7 +18,7 @@ Public Class frmExport
         End If
 
         ' Start the export process now...
-        Dim strResults = frmMain.StartExport(dtStartDate.EditValue, dtEndDate.EditValue, btSaveLocation.EditValue)
+        frmMain.StartExport(dtStartDate.EditValue, dtEndDate.EditValue, btSaveLocation.EditValue)
         ApplicationSettings.DisplayDialog("Appointments Have Been Exported.", MessageBoxIcon.Information)
 
 

@@ -205,11 +205,9 @@ Public Class frmMain
     Private Sub SaveAll()
 
         'Save All Resources & Appointments
-        Dim dataclean As String = ApplicationSettings.AppointmentDataStore
         ' The whole appointment list is serialised and written back in one call, replacing what
         ' was stored.
-        Dim AppList As String = AppointmentCollection.Save()
-        SchedulerManager.WriteData(AppList, SchedulerTypes.Appointment)
+        SchedulerManager.WriteData(AppointmentCollection.Save(), SchedulerTypes.Appointment)
 
     End Sub
 
@@ -226,23 +224,21 @@ Public Class frmMain
         'Prepare The Print Out Style
         SetPrintStyle(begindate, enddate)
 
-        Dim strpath As String = fileloc
-
         Dim printingSystem As New PrintingSystem
         Dim printableComponentLink As New PrintableComponentLink(printingSystem)
 
         printableComponentLink.Component = SchedulerControl1
         printableComponentLink.CreateDocument()
-        printableComponentLink.ExportToPdf(strpath)
+        printableComponentLink.ExportToPdf(fileloc)
         printableComponentLink.Dispose()
         printingSystem.Dispose()
 
         ' Opens the written PDF with whatever program the system has for that file type. Without
         ' one (Mono with no xdg-open answers "Access denied") the PDF stays written and the export
         ' still completes.
-        If File.Exists(strpath) Then
+        If File.Exists(fileloc) Then
             Dim newProcess As New Process
-            newProcess.StartInfo.FileName = strpath
+            newProcess.StartInfo.FileName = fileloc
             Try
                 newProcess.Start()
             Catch ex As Exception
@@ -281,8 +277,8 @@ Public Class frmMain
     Private Sub SchedulerControl1_EditAppointmentFormShowing(ByVal sender As Object, ByVal e As AppointmentFormEventArgs) Handles SchedulerControl1.EditAppointmentFormShowing
 
         'Display The New Form In Ribbon Style
-        Dim form As DevExpress.XtraEditors.XtraForm = New AppointmentFormRibbonStyle(SchedulerControl1, e.Appointment, e.OpenRecurrenceForm)
-        CType(form, DevExpress.XtraScheduler.UI.AppointmentFormRibbonStyle).ReadOnly = e.ReadOnly
+        Dim form As New AppointmentFormRibbonStyle(SchedulerControl1, e.Appointment, e.OpenRecurrenceForm)
+        form.ReadOnly = e.ReadOnly
         form.LookAndFeel.ParentLookAndFeel = SchedulerControl1.LookAndFeel
 
         'Set The Form Icon
@@ -439,11 +435,8 @@ Public Class frmMain
             ' The password is checked only when Enter is pressed.
             If e.KeyCode = Keys.Enter Then
 
-                'Set Login
-                Dim validateinfo As Boolean = AuthManager.Login(tsPassword.Text)
-
                 ' Both the result of Login and IsLoggedIn must be true.
-                If validateinfo = True AndAlso AuthManager.IsLoggedIn Then
+                If AuthManager.Login(tsPassword.Text) AndAlso AuthManager.IsLoggedIn Then
 
                     Me.Show()
 

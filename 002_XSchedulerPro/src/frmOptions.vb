@@ -38,7 +38,6 @@ Public Class frmOptions
 
     Private Sub bbSave_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbSave.ItemClick
         Try
-            Dim Encrypted As String
             Const Password As String = "OFRna73m*aze01xY"
 
             ' The stored password is replaced only when protection is checked and the box received
@@ -47,8 +46,7 @@ Public Class frmOptions
             If (ckPasswordProtection.CheckState = CheckState.Checked AndAlso IsPasswordUpdated = True) Then
                 If txtPassword.Text <> String.Empty Then
                     ' Encryption:
-                    Encrypted = AESEncryption.Encrypt(txtPassword.Text, Globals.SecurityKey, "Kosher", "SHA1", 2, Password, 256)
-                    My.Settings.SchedulePassword = Encrypted
+                    My.Settings.SchedulePassword = AESEncryption.Encrypt(txtPassword.Text, Globals.SecurityKey, "Kosher", "SHA1", 2, Password, 256)
                 End If
             ElseIf (ckPasswordProtection.CheckState = CheckState.Checked AndAlso IsPasswordUpdated = False AndAlso My.Settings.SchedulePassword = String.Empty) Then
                 ' Exits before any setting is written, so nothing on the form is saved until a
@@ -57,9 +55,9 @@ Public Class frmOptions
                 Exit Sub
             End If
 
-            My.Settings.DefaultViewType = CStr(Me.cboViewType.Text)
-            My.Settings.EmailAddress = CStr(Me.txtEmailAddress.Text.Trim)
-            My.Settings.MobileNumber = CStr(Me.txtMobileNumber.Text)
+            My.Settings.DefaultViewType = Me.cboViewType.Text
+            My.Settings.EmailAddress = Me.txtEmailAddress.Text.Trim
+            My.Settings.MobileNumber = Me.txtMobileNumber.Text
             My.Settings.TimeScale = CInt(Me.spTimeScale.EditValue)
 
             ' Applied to the main form's day view at once, for example 15 becomes 15-minute slots.
@@ -67,8 +65,8 @@ Public Class frmOptions
             frmMain.SchedulerControl1.Views.DayView.TimeScale = TimeSpan.FromMinutes(My.Settings.TimeScale)
 
             ' Activation Indicators:
-            My.Settings.IsSMSEnabled = CBool(IIf(Me.ckEnableSMS.CheckState = CheckState.Checked, True, False))
-            My.Settings.IsPasswordProtected = CBool(IIf(Me.ckPasswordProtection.CheckState = CheckState.Checked, True, False))
+            My.Settings.IsSMSEnabled = Me.ckEnableSMS.CheckState = CheckState.Checked
+            My.Settings.IsPasswordProtected = Me.ckPasswordProtection.CheckState = CheckState.Checked
 
 
             My.Settings.Save()

@@ -51,7 +51,7 @@ Public NotInheritable Class TripleDESEncryption
             tripleDESCryptoService.Clear()
 
             ' Convert the encrypted stream to a printable string
-            Return Convert.ToBase64String(tripleDES, 0, Fix(tripleDES.Length))
+            Return Convert.ToBase64String(tripleDES, 0, tripleDES.Length)
         Catch
             Throw
         End Try
