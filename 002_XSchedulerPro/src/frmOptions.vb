@@ -38,7 +38,7 @@ Public Class frmOptions
 
     Private Sub bbSave_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbSave.ItemClick
         Try
-            Const Password As String = "OFRna73m*aze01xY"
+            Const InitialVector As String = "OFRna73m*aze01xY"
 
             ' The stored password is replaced only when protection is checked and the box received
             ' non-empty text since load. The flag is never reset, so text typed and then cleared
@@ -46,7 +46,7 @@ Public Class frmOptions
             If (ckPasswordProtection.CheckState = CheckState.Checked AndAlso IsPasswordUpdated = True) Then
                 If txtPassword.Text <> String.Empty Then
                     ' Encryption:
-                    My.Settings.SchedulePassword = AESEncryption.Encrypt(txtPassword.Text, Globals.SecurityKey, "Kosher", "SHA1", 2, Password, 256)
+                    My.Settings.SchedulePassword = AESEncryption.Encrypt(txtPassword.Text, Globals.SecurityKey, "Kosher", "SHA1", 2, InitialVector, 256)
                 End If
             ElseIf (ckPasswordProtection.CheckState = CheckState.Checked AndAlso IsPasswordUpdated = False AndAlso My.Settings.SchedulePassword = String.Empty) Then
                 ' Exits before any setting is written, so nothing on the form is saved until a
