@@ -1,6 +1,3 @@
-Imports DevExpress.XtraScheduler
-Imports DevExpress.XtraScheduler.Localization
-Imports DevExpress.XtraScheduler.Native
 Public Class SchedulerManager
     Public Shared Function WriteData(ByVal serialized As String, ByVal type As SchedulerTypes) As Boolean
         ' In VB, Nothing compares equal to an empty string, so both return False here. In that
