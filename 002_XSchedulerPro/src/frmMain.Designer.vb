@@ -42,7 +42,7 @@ Partial Class frmMain
         Me.BarButtonGroup1 = New DevExpress.XtraBars.BarButtonGroup
         Me.bbSettings = New DevExpress.XtraBars.BarButtonItem
         Me.bbSearch = New DevExpress.XtraBars.BarButtonItem
-        Me.bbRefrsh = New DevExpress.XtraBars.BarButtonItem
+        Me.bbRefresh = New DevExpress.XtraBars.BarButtonItem
         Me.bbExport = New DevExpress.XtraBars.BarSubItem
         Me.bbExportPDF = New DevExpress.XtraBars.BarButtonItem
         Me.bbExportOutlook = New DevExpress.XtraBars.BarButtonItem
@@ -86,7 +86,7 @@ Partial Class frmMain
         Me.RibbonControl.ApplicationIcon = My.Resources.Resources.Clock
         Me.RibbonControl.ExpandCollapseItem.Id = 0
         Me.RibbonControl.ExpandCollapseItem.Name = ""
-        Me.RibbonControl.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.RibbonControl.ExpandCollapseItem, Me.bbSaveAll, Me.ViewNavigatorBackwardItem1, Me.ViewNavigatorForwardItem1, Me.ViewNavigatorTodayItem1, Me.ViewNavigatorZoomInItem1, Me.ViewNavigatorZoomOutItem1, Me.ViewSelectorItem1, Me.ViewSelectorItem2, Me.ViewSelectorItem3, Me.ViewSelectorItem4, Me.ViewSelectorItem5, Me.ViewSelectorItem6, Me.BarButtonGroup1, Me.bbSettings, Me.bbSearch, Me.bbRefrsh, Me.bbExport, Me.bbExportPDF, Me.bbExportOutlook, Me.bbHideMe, Me.bbImport, Me.bbImportOutlook, Me.bbImportVCalander, Me.bbImportICalender})
+        Me.RibbonControl.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.RibbonControl.ExpandCollapseItem, Me.bbSaveAll, Me.ViewNavigatorBackwardItem1, Me.ViewNavigatorForwardItem1, Me.ViewNavigatorTodayItem1, Me.ViewNavigatorZoomInItem1, Me.ViewNavigatorZoomOutItem1, Me.ViewSelectorItem1, Me.ViewSelectorItem2, Me.ViewSelectorItem3, Me.ViewSelectorItem4, Me.ViewSelectorItem5, Me.ViewSelectorItem6, Me.BarButtonGroup1, Me.bbSettings, Me.bbSearch, Me.bbRefresh, Me.bbExport, Me.bbExportPDF, Me.bbExportOutlook, Me.bbHideMe, Me.bbImport, Me.bbImportOutlook, Me.bbImportVCalander, Me.bbImportICalender})
         Me.RibbonControl.Location = New System.Drawing.Point(0, 0)
         Me.RibbonControl.MaxItemId = 28
         Me.RibbonControl.Name = "RibbonControl"
@@ -216,12 +216,12 @@ Partial Class frmMain
         Me.bbSearch.Id = 16
         Me.bbSearch.Name = "bbSearch"
         '
-        'bbRefrsh
+        'bbRefresh
         '
-        Me.bbRefrsh.Caption = "Refresh"
-        Me.bbRefrsh.Glyph = My.Resources.Resources.Refresh
-        Me.bbRefrsh.Id = 17
-        Me.bbRefrsh.Name = "bbRefrsh"
+        Me.bbRefresh.Caption = "Refresh"
+        Me.bbRefresh.Glyph = My.Resources.Resources.Refresh
+        Me.bbRefresh.Id = 17
+        Me.bbRefresh.Name = "bbRefresh"
         '
         'bbExport
         '
@@ -315,7 +315,7 @@ Partial Class frmMain
         'RibbonPageGroup2
         '
         Me.RibbonPageGroup2.ItemLinks.Add(Me.bbSearch)
-        Me.RibbonPageGroup2.ItemLinks.Add(Me.bbRefrsh)
+        Me.RibbonPageGroup2.ItemLinks.Add(Me.bbRefresh)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.bbSettings)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.bbHideMe)
         Me.RibbonPageGroup2.Name = "RibbonPageGroup2"
@@ -469,7 +469,7 @@ Partial Class frmMain
     Friend WithEvents bbSettings As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents RibbonPageGroup2 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
     Friend WithEvents bbSearch As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents bbRefrsh As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbRefresh As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
     Friend WithEvents DefaultToolTipController1 As DevExpress.Utils.DefaultToolTipController
     Friend WithEvents bbExport As DevExpress.XtraBars.BarSubItem

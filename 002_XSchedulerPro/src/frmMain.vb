@@ -310,7 +310,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub bbRefrsh_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbRefrsh.ItemClick
+    Private Sub bbRefresh_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbRefresh.ItemClick
         Try
             ' Clearing the filter shows all appointments again, for example after a search.
             SchedulerStorage1.Appointments.Filter = ""

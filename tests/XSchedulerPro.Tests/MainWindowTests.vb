@@ -205,7 +205,7 @@ Public Class MainWindowTests
             Assert.That(f.SchedulerControl1.VisibleAppointments.Select(Function(a) a.Subject), [Is].EqualTo({"Team lunch"}))
         End Using
 
-        f.bbRefrsh.PerformClick()
+        f.bbRefresh.PerformClick()
         Assert.That(f.SchedulerStorage1.Appointments.Filter, [Is].Empty)
         Assert.That(f.SchedulerControl1.VisibleAppointments.Count, [Is].EqualTo(2))
     End Sub
