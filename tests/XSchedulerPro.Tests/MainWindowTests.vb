@@ -44,13 +44,9 @@ Public Class MainWindowTests
 
     <TearDown>
     Public Sub TearDown()
-        Using New Dialogs()
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                f.Close()
-            Next
-            XScheduler.Pro.My.MyProject.Forms.frmMain = Nothing
-            XScheduler.Pro.My.MyProject.Forms.frmLogin = Nothing
-        End Using
+        Dialogs.CloseAllForms()
+        XScheduler.Pro.My.MyProject.Forms.frmMain = Nothing
+        XScheduler.Pro.My.MyProject.Forms.frmLogin = Nothing
         For Each name As String In SettingNames
             Settings.Item(name) = SavedSettings(name)
         Next

@@ -35,6 +35,15 @@ Public Class Dialogs
         Return condition()
     End Function
 
+    ''' <summary>Closes every open form, answering the message boxes that closing shows.</summary>
+    Public Shared Sub CloseAllForms()
+        Using New Dialogs()
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                f.Close()
+            Next
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Stop()
         Ticker.Dispose()

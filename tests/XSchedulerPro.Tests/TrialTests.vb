@@ -31,13 +31,9 @@ Public Class TrialTests
 
     <TearDown>
     Public Sub TearDown()
-        Using New Dialogs()
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                f.Close()
-            Next
-            XScheduler.Pro.My.MyProject.Forms.frmMain = Nothing
-            XScheduler.Pro.My.MyProject.Forms.frmTrial = Nothing
-        End Using
+        Dialogs.CloseAllForms()
+        XScheduler.Pro.My.MyProject.Forms.frmMain = Nothing
+        XScheduler.Pro.My.MyProject.Forms.frmTrial = Nothing
         Settings.EmailAddress = SavedEmail
         Settings.Save()
         ApplicationSettings.TrialEnforce = New TrialEnforcement
